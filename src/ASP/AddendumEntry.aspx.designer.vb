@@ -10,6 +10,7 @@ Namespace ASP
 <Global.System.Runtime.CompilerServices.CompilerGlobalScope()>
 Public Class labresult_addendumentry_aspx
     Inherits Global.LabResult_AddendumEntry
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
 
