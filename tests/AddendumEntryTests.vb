@@ -65,7 +65,6 @@ Public Class SaveAndPrintTests
     Public Sub SavingEmptyTextWarnsAndStoresNothing()
         Dim bill As New TestBill("Y", "Y", "I", True)
         Dim browser As Browser = bill.SignIn()
-        browser.Open(bill.PagePath)
         Dim delta As String = browser.Click("BtnTempSaveButton", New Dictionary(Of String, String) From {{"ckAddendum", ""}})
         Assert.Contains("ShowError('Warning','Please enter addendum data..')", delta)
         Assert.Equal(0L, bill.Run("SELECT COUNT(*) FROM Addendum WHERE Bmc_Slno = @slno"))
@@ -75,7 +74,6 @@ Public Class SaveAndPrintTests
     Public Sub SavingStoresTheTextAndASecondSaveUpdatesTheSameRow()
         Dim bill As New TestBill("Y", "Y", "I", True)
         Dim browser As Browser = bill.SignIn()
-        browser.Open(bill.PagePath)
         Dim delta As String = browser.Click("BtnTempSaveButton", New Dictionary(Of String, String) From {{"ckAddendum", "Sample lipaemic"}})
         Assert.Contains("ShowError('Info','Data saved successfully ')", delta)
         Assert.DoesNotMatch("id=""btnPrint""[^>]*disabled=", delta)
@@ -92,7 +90,6 @@ Public Class SaveAndPrintTests
     Public Sub ASaveThatFailsSaysSo()
         Dim bill As New TestBill("Y", "Y", "I", True)
         Dim browser As Browser = bill.SignIn()
-        browser.Open(bill.PagePath)
         Dim delta As String = browser.Click("BtnTempSaveButton", New Dictionary(Of String, String) From {{"ckAddendum", "Text"}, {"hidAecNo", "-1"}})
         Assert.Contains("ShowError('Warning','Failed to save .');", delta)
     End Sub
@@ -101,7 +98,6 @@ Public Class SaveAndPrintTests
     Public Sub PrintOpensThePreviewOfTheSavedAddendum()
         Dim bill As New TestBill("Y", "Y", "I", True)
         Dim browser As Browser = bill.SignIn()
-        browser.Open(bill.PagePath)
         browser.Click("BtnTempSaveButton", New Dictionary(Of String, String) From {{"ckAddendum", "Clotted sample"}})
         Assert.Contains("PrintPreview('ResultPrintPreview.aspx?Page=ResultPrint&Sfrom=AddendumP');", browser.Click("btnPrint"))
         Dim html As String = browser.Client.GetStringAsync("/LabResult/ResultPrintPreview.aspx?Page=ResultPrint&Sfrom=AddendumP").Result

@@ -43,7 +43,7 @@ Public Class TestBill
         End Using
     End Function
 
-    ''' <summary>A browser signed in, through the sign-in page, as the user of this bill's technician.</summary>
+    ''' <summary>A browser signed in, through the sign-in page, as the user of this bill's technician; it has the bill's page open.</summary>
     Public Function SignIn() As Browser
         Dim oBrowser As New Browser()
         oBrowser.Open($"/Login.aspx?UserCode=U{Key}&UserName=tester&HoCode=H{Key}&LbCode=L{Key}&ReturnUrl={WebUtility.UrlEncode(PagePath)}")
