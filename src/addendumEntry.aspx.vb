@@ -122,7 +122,7 @@ Partial Public Class LabResult_AddendumEntry
                 divDoctor.InnerText = IIf(Not IsDBNull(dtResultData.Rows(0)("Doc_Name")), dtResultData.Rows(0)("Doc_Name"), "")
                 divPtno.InnerText = IIf(Not IsDBNull(dtResultData.Rows(0)("Pt_No")), dtResultData.Rows(0)("Pt_No"), "")
 
-                If Not IsNothing(dtResultData.Rows(0)("Bmc_Ipop")) AndAlso dtResultData.Rows(0)("Bmc_Ipop").Trim.Length > 0 Then
+                If Not IsDBNull(dtResultData.Rows(0)("Bmc_Ipop")) AndAlso dtResultData.Rows(0)("Bmc_Ipop").Trim.Length > 0 Then
                     Dim sPatType As Object = dtResultData.Rows(0)("Bmc_Ipop").Trim
                     If sPatType = "I" Then
                         DivpatType.Attributes.Add("class", "IP Legend")
@@ -134,7 +134,7 @@ Partial Public Class LabResult_AddendumEntry
                 End If
 
                 Dim sSex As String
-                Select Case (dtResultData.Rows(0)("Ptc_Sex"))
+                Select Case (dtResultData.Rows(0)("Ptc_Sex").ToString)
                     Case "M"
                         sSex = "Male"
                     Case "F"

@@ -33,6 +33,16 @@ Public Class OpenTests
     End Sub
 
     <Fact>
+    Public Sub ABillWithNoPatientTypeOrSexStillLoadsItsTechnician()
+        Dim bill As New TestBill("Y", "Y", Nothing, True)
+        bill.Run("UPDATE Patient SET Ptc_Sex = NULL WHERE Pt_No = CONCAT('P', @k)")
+        Dim html As String = bill.SignIn().Open(bill.PagePath)
+        Assert.Contains(">Other/34 Y 5 D</div>", html)
+        Assert.Matches("id=""txtLtName"" type=""text"" class=""Mandatory"" value=""Tech " & bill.Key & """ />", html)
+        Assert.DoesNotContain("Error on loading result", html)
+    End Sub
+
+    <Fact>
     Public Sub AnAddendumSavedBeforeLoadsWithItsTechnicianAndPrintEnabled()
         Dim bill As New TestBill("Y", "Y", "I", True)
         bill.Run("INSERT INTO Addendum (Bmc_Slno, Bmc_Cnt, Pd_Code, Tsc_Pdcodesub, Aec_Data, Aec_Ltcode) VALUES (@slno, 1, CONCAT('C', @k), CONCAT('C', @k), 'Repeat advised', CONCAT('V', @k))")

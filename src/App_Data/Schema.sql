@@ -3,10 +3,10 @@ CREATE TABLE Hospital (Ho_Code VARCHAR(10) PRIMARY KEY, Hoc_Name VARCHAR(100) NO
 CREATE TABLE Salutation (Sa_Code VARCHAR(10) PRIMARY KEY, Sac_Alias VARCHAR(20) NOT NULL);
 CREATE TABLE Doctor (Do_Code VARCHAR(10) PRIMARY KEY, Doc_Name VARCHAR(100) NOT NULL);
 CREATE TABLE Patient (Pt_No VARCHAR(20) PRIMARY KEY, Sa_Code VARCHAR(10), Ptc_Name VARCHAR(100) NOT NULL, Ptc_Sex VARCHAR(1));
--- Bmc_Ipop: I (in-patient), O (out-patient) or empty; the age is the patient's on the bill date.
+-- Bmc_Ipop: I (in-patient), O (out-patient), empty or NULL; the age is the patient's on the bill date.
 CREATE TABLE Bill (
     Bmc_Slno INT NOT NULL, Bmc_Cnt INT NOT NULL, Bm_No VARCHAR(20) NOT NULL, Bmd_Date DATETIME, Ho_Code VARCHAR(10),
-    Pt_No VARCHAR(20) NOT NULL, Ptn_Yearage INT, Ptn_Monthage INT, Ptn_Dayage INT, Bmc_Ipop VARCHAR(1) NOT NULL DEFAULT '',
+    Pt_No VARCHAR(20) NOT NULL, Ptn_Yearage INT, Ptn_Monthage INT, Ptn_Dayage INT, Bmc_Ipop VARCHAR(1),
     Do_Code VARCHAR(10), Bmc_Docode VARCHAR(10),
     PRIMARY KEY (Bmc_Slno, Bmc_Cnt));
 CREATE TABLE LabProcedure (Pd_Code VARCHAR(10) PRIMARY KEY, Pdc_Name VARCHAR(100) NOT NULL, Pdc_Reptype VARCHAR(10));
