@@ -43,8 +43,6 @@ Partial Public Class LabResult_AddendumEntry
         Dim oMenuBLL As New MenuBLL
         Dim oMenuRightsDT As New DataTable()
 
-        Dim sbStyles As New System.Text.StringBuilder
-        Dim sSSId As String = ""
         oMenuRightsDT = oMenuBLL.GetUserMenuData(Session("HoCode"), Session("UserCode"), Session("UserName"), "LR", "S", "")
         ViewState("Rights") = oMenuRightsDT
         Dim _labBLL As New LabResultBLL
@@ -77,8 +75,6 @@ Partial Public Class LabResult_AddendumEntry
         Try
             Dim BmcSlno As String
             Dim BmcCnt As String
-            Dim dtResultHeaderInfo As New DataTable
-            Dim dtLabResult As New DataTable
 
             BmcSlno = Request("BmcSlno")
             BmcCnt = Request("BmcCnt")
@@ -193,7 +189,6 @@ Partial Public Class LabResult_AddendumEntry
 
             Dim iRights As Integer = 0
 
-            iRights = 0
             iRights = CType(ViewState("Rights"), DataTable).Select("CMENU_UNIQUEID='ALLOW_LABTECH_CHANGE'").Count
             If iRights > 0 Then
                 txtLtName.Disabled = False
@@ -260,7 +255,6 @@ Partial Public Class LabResult_AddendumEntry
 
             Dim dtprint As New DataTable
             Dim dRw As DataRow
-            Dim i As Integer = 0
             dtprint.Columns.Add("BmcSlno")
             dtprint.Columns.Add("BmcCnt")
             dtprint.Columns.Add("BmNo")
