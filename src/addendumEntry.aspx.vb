@@ -45,8 +45,6 @@ Partial Public Class LabResult_AddendumEntry
 
         oMenuRightsDT = oMenuBLL.GetUserMenuData(Session("HoCode"), Session("UserCode"), Session("UserName"), "LR", "S", "")
         ViewState("Rights") = oMenuRightsDT
-        Dim _labBLL As New LabResultBLL
-        Dim _genFun As New GenFunction
         Dim loParameter As New LABParameterSettingDTO
         _genFun.CheckSession()
         loParameter = _labBLL.GetLabParameter(Session("HoCode"), Session("LbCode"))
@@ -202,7 +200,7 @@ Partial Public Class LabResult_AddendumEntry
     End Sub
 
     Private Sub RunScript(ByVal Script As String)
-        ScriptManager.RegisterClientScriptBlock(DirectCast(Me, Page), Me.GetType(), DateTime.Now.ToString("yyyyMMddHHmmss") & Rnd(1500), Script, True)
+        ScriptManager.RegisterClientScriptBlock(Me, Me.GetType(), DateTime.Now.ToString("yyyyMMddHHmmss") & Rnd(1500), Script, True)
     End Sub
 
     Protected Sub BtnTempSaveButton_ServerClick(sender As Object, e As System.EventArgs) Handles BtnTempSaveButton.ServerClick
@@ -250,7 +248,6 @@ Partial Public Class LabResult_AddendumEntry
 
     Protected Sub btnPrint_ServerClick(sender As Object, e As System.EventArgs) Handles btnPrint.ServerClick
 
-        Dim genfun As New GenFunction
         Try
 
             Dim dtprint As New DataTable
@@ -278,15 +275,15 @@ Partial Public Class LabResult_AddendumEntry
             Dim sPageUrl As String = "ResultPrintPreview.aspx?Page=ResultPrint&Sfrom=AddendumP"
             Session("PrintData") = dtprint
             If (dtprint.Rows.Count > 0) Then
-                genfun.RunScript(Me, "PrintPreview('" & sPageUrl & "');", True)
+                _genFun.RunScript(Me, "PrintPreview('" & sPageUrl & "');", True)
             Else
-                genfun.RunScript(Me, "ShowError('Warning','Sorry you have no permission to view hidden or blocked results ');", True)
+                _genFun.RunScript(Me, "ShowError('Warning','Sorry you have no permission to view hidden or blocked results ');", True)
                 Exit Sub
             End If
 
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " + Reflection.MethodBase.GetCurrentMethod.Name + " , Exception: " + ex.Message + " Exception Path : " + Web.HttpContext.Current.Request.RawUrl, ex, "", "")
-            genfun.RunScript(Me, "ShowError('Warning','Something wrong happens');", True)
+            _genFun.RunScript(Me, "ShowError('Warning','Something wrong happens');", True)
         End Try
     End Sub
 End Class
